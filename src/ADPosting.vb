@@ -72,8 +72,8 @@ Public Class ADPosting
         If IsDBNull(cPostDate) Then
         ElseIf Len(Trim(cPostDate)) <= 0 Then
         Else
-            ' Parsed with the same dd/MMM/yyyy format the pickers display.
-            dPostDate = CommModule.stod(cPostDate, mdtfmtdisp)
+            ' stod gives dd/MM/yyyy text, read day-first on any culture.
+            dPostDate = Date.ParseExact(CommModule.stod(cPostDate, mdtfmtdisp), "dd/MM/yyyy", Globalization.CultureInfo.InvariantCulture)
             postdate.Value = dPostDate
         End If
         ' AddDays rolls over month and year, so a last post date of the 31st of December suggests
