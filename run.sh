@@ -23,7 +23,7 @@ GRANT ALL ON adposting.* TO adposting@'%';
 SQL
 mariadb --socket="$db/sock" -u"$me" adposting <src/schema.sql
 case "${1:-}" in
-  test) xvfb-run -a -s "-screen 0 1024x768x24" dotnet test tests ;;
+  test) xvfb-run -a -s "-screen 0 1024x768x24" sh -c 'openbox & dotnet test tests' ;;
   start) dotnet build example && mono example/bin/Debug/net48/ADPostingHost.exe "$ADPOSTING_DB" ;;
   *) echo "usage: $0 test|start" >&2; exit 2 ;;
 esac

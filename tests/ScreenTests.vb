@@ -1,4 +1,4 @@
-Public Class OpenTests
+Public Class ScreenTests
     <Fact>
     Public Sub ShowsTitleLastPostDateAndNextDay()
         Dim mCulture = Threading.Thread.CurrentThread.CurrentCulture
@@ -16,6 +16,14 @@ Public Class OpenTests
         Using mForm = OpenScreen(Nothing)
             Assert.Equal(Today, Picker(mForm, "postdate").Value.Date)
             Assert.Equal(Today.AddDays(1), Picker(mForm, "newpostdate").Value.Date)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub CloseClosesTheScreen()
+        Using mForm = OpenScreen(Nothing)
+            CType(mForm.Controls.Find("cmdExt", True)(0), Button).PerformClick()
+            Assert.True(mForm.IsDisposed)
         End Using
     End Sub
 End Class
