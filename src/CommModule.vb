@@ -66,10 +66,10 @@ Module CommModule
         If Len(Trim(m_string)) <= Len(Trim(m_elementfm)) Then Return ""
         If UCase(m_string).Contains(UCase(m_elementfm)) Then
             Dim fmpos As Decimal = 0
-            fmpos = (m_string.ToUpper.IndexOf(m_elementfm))
+            fmpos = (m_string.ToUpper.IndexOf(UCase(m_elementfm)))
             fmpos = fmpos + Len(m_elementfm) + 1
             Dim topos As Decimal = 0
-            topos = (m_string.ToUpper.IndexOf(m_elementto))
+            topos = (m_string.ToUpper.IndexOf(UCase(m_elementto)))
             Dim cnt As Decimal = 0
             cnt = (topos - fmpos) + 1
             Dim m_val As String
