@@ -41,7 +41,7 @@ Public Class ADPosting
         End Select
     End Function
 
-    Private Sub ADRecalc_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub ADPosting_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim AssemblyVersion As String = ""
         Dim nofile As String
         nofile = Me.[GetType]().Assembly.GetName().Name
@@ -88,7 +88,7 @@ Public Class ADPosting
         Me.Close()
     End Sub
 
-    Private Sub cmdRecalc_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdRecalc.Click
+    Private Sub cmdRecalc_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdRecalc.Click
         misErrors = VariantType.Empty
         If misErrors > 0 Then Exit Sub
         Dim mAns As VariantType
