@@ -19,19 +19,19 @@ Public Class ADPosting
         ' WParam carries the bare virtual key without modifier bits, so Shift+Enter or Ctrl+Enter
         ' also match Enter here.
         Dim keyCode As System.Windows.Forms.Keys = CType(msg.WParam.ToInt32, Keys)
-        Dim mstring As String
+        Dim mTypeName As String
 
         Select Case keyCode
             Case Keys.Enter
                 ' Only these exact control types turn Enter into Tab. Returning True swallows the
                 ' Enter. Derived types such as MaskedTextBox have other type names and fall
                 ' through to default handling.
-                mstring = Me.ActiveControl.GetType.Name.Trim.ToString.ToUpper
-                If mstring = "TextBox".ToUpper Then
+                mTypeName = Me.ActiveControl.GetType.Name.ToUpper
+                If mTypeName = "TextBox".ToUpper Then
                     System.Windows.Forms.SendKeys.Send("{tab}") : Return True
-                ElseIf mstring = "ComboBox".ToUpper Then
+                ElseIf mTypeName = "ComboBox".ToUpper Then
                     System.Windows.Forms.SendKeys.Send("{tab}") : Return True
-                ElseIf mstring = "DateTimePicker".ToUpper Then
+                ElseIf mTypeName = "DateTimePicker".ToUpper Then
                     System.Windows.Forms.SendKeys.Send("{tab}") : Return True
                 Else
                     Return MyBase.ProcessCmdKey(msg, keyData)
@@ -43,13 +43,13 @@ Public Class ADPosting
 
     Private Sub ADPosting_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim AssemblyVersion As String = ""
-        Dim nofile As String
-        nofile = Me.[GetType]().Assembly.GetName().Name
-        nofile += ".dll"
-        Dim ff1 As Object
-        If File.Exists(DLLModule.sComponentPath & "\" & nofile) Then
-            ff1 = System.Diagnostics.FileVersionInfo.GetVersionInfo(DLLModule.sComponentPath & "\" & nofile)
-            AssemblyVersion = ff1.FileVersion.ToString
+        Dim dllName As String
+        dllName = Me.[GetType]().Assembly.GetName().Name
+        dllName += ".dll"
+        Dim versionInfo As System.Diagnostics.FileVersionInfo
+        If File.Exists(DLLModule.sComponentPath & "\" & dllName) Then
+            versionInfo = System.Diagnostics.FileVersionInfo.GetVersionInfo(DLLModule.sComponentPath & "\" & dllName)
+            AssemblyVersion = versionInfo.FileVersion.ToString
         End If
         Me.Text = DLLModule.sMenudesc & " @ " & DLLModule.sCompName & " (" & DLLModule.sUserId & ") Ver. " & AssemblyVersion
         ToolStripLabel4.Text = DBFunctions.sRelDTTM
