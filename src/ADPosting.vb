@@ -66,7 +66,6 @@ Public Class ADPosting
         newpostdate.Value = Now()
         Dim cPostDate As String
         Dim dPostDate As Date
-        cPostDate = ""
         ' With no stored date, postdate keeps today and tomorrow is suggested.
         cPostDate = DBFunctions.GetItem(DBFunctions.dsnCompType, DBFunctions.dsnCompStr, "select max(postdate) as postdate from adposting ")
         If IsDBNull(cPostDate) Then
@@ -78,10 +77,7 @@ Public Class ADPosting
         End If
         ' AddDays rolls over month and year, so a last post date of the 31st of December suggests
         ' the 1st of January.
-        Dim newdate As Date = postdate.Value
-
-        ' Add days to Date.
-        newpostdate.Value = newdate.AddDays(1)
+        newpostdate.Value = postdate.Value.AddDays(1)
     End Sub
 
     Private Sub cmdext_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdExt.Click
@@ -96,8 +92,6 @@ Public Class ADPosting
         mAns = MsgBox("Are You Sure, Post Above Date ?", MsgBoxStyle.YesNo, "Question")
         If mAns <> MsgBoxResult.Yes Then Exit Sub
         mErrMessage = ""
-        Dim dPostDate As Date
-        dPostDate = newpostdate.Value
         ' Saved as yyyyMMdd text, not in the display format.
         mQuery = "update adposting set postdate='" & Format(newpostdate.Value, "yyyyMMdd") & "' "
         mErrMessage = DBFunctions.Exec_SQL(DBFunctions.dsnCompType, DBFunctions.dsnCompStr, mQuery)
