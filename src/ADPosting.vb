@@ -87,7 +87,7 @@ Public Class ADPosting
     Private Sub cmdRecalc_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdRecalc.Click
         misErrors = VariantType.Empty
         If misErrors > 0 Then Exit Sub
-        Dim mAns As VariantType
+        Dim mAns As MsgBoxResult
         ' Any answer but Yes returns before the database is touched.
         mAns = MsgBox("Are You Sure, Post Above Date ?", MsgBoxStyle.YesNo, "Question")
         If mAns <> MsgBoxResult.Yes Then Exit Sub
